@@ -1,0 +1,3 @@
+Public Class select_bar
+
+End Class
